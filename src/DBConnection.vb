@@ -80,7 +80,7 @@ Public Class DBConnection
         ' An open connection is reused, so property changes made after opening apply only once it
         ' is closed or broken.
         If (mSqlConexao Is Nothing) OrElse _
-            mSqlConexao.State = ConnectionState.Broken Or _
+            mSqlConexao.State = ConnectionState.Broken OrElse _
             mSqlConexao.State = ConnectionState.Closed Then
             mSqlConexao = New MySql.Data.MySqlClient.MySqlConnection()
             mSqlConexao.ConnectionString = OConnString

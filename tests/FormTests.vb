@@ -23,4 +23,61 @@ Public Class FormTests
         Assert.Same(form.SplitContainer1.Panel2, form.ListBox1.Parent)
     End Sub
 
+    <Fact>
+    Public Sub DataSetButtonFillsTheGrid()
+        UseTestServer()
+        Using form As New mySQL_NET.frmMySQL()
+            form.Show()
+
+            Assert.Equal(0, MessageBoxesShownBy(AddressOf form.btnDS.PerformClick))
+
+            Dim rows = form.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(row) Not row.IsNewRow)
+            Assert.Equal({"1 Ana ana@exemplo.com", "2 Bruno bruno@exemplo.com"}, rows.Select(Function(row) String.Join(" ", row.Cells.Cast(Of DataGridViewCell)().Select(Function(cell) cell.Value))))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DataReaderButtonAppendsALinePerRowAtEachClick()
+        UseTestServer()
+        Using form As New mySQL_NET.frmMySQL()
+            form.Show()
+
+            Assert.Equal(0, MessageBoxesShownBy(Sub()
+                                                    form.btnDR.PerformClick()
+                                                    form.btnDR.PerformClick()
+                                                End Sub))
+
+            Dim lines = {"1" & vbTab & "Ana" & vbTab & "ana@exemplo.com", "2" & vbTab & "Bruno" & vbTab & "bruno@exemplo.com"}
+            Assert.Equal(lines.Concat(lines), form.ListBox1.Items.Cast(Of String)())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AWrongPasswordShowsTheErrorAndLeavesGridAndList()
+        UseTestServer()
+        Using form As New mySQL_NET.frmMySQL()
+            form.Show()
+            form.btnDS.PerformClick()
+            form.btnDR.PerformClick()
+            Dim grid = form.DataGridView1.DataSource
+            mySQL_NET.My.MySettings.Default.pwd = "errada"
+
+            Assert.Equal(1, MessageBoxesShownBy(AddressOf form.btnDS.PerformClick))
+            Assert.NotEqual(0, MessageBoxesShownBy(AddressOf form.btnDR.PerformClick))
+
+            Assert.Same(grid, form.DataGridView1.DataSource)
+            Assert.Equal(2, form.ListBox1.Items.Count)
+        End Using
+
+        Dim db As New mySQL_NET.DBConnection()
+        Dim ds As DataSet = Nothing
+        Dim dr As Object = Nothing
+        Assert.Equal(2, MessageBoxesShownBy(Sub()
+                                                ds = db.ExecuteDS(Sql)
+                                                dr = db.ExecuteDR(Sql)
+                                            End Sub))
+        Assert.Empty(ds.Tables)
+        Assert.Null(dr)
+    End Sub
+
 End Class
