@@ -4,13 +4,14 @@ Public Class SettingsTests
     Public Sub SettingsAtTheirDefaultsAreSavedAndReadBack()
         ' The test host's own user.config goes first, so that every value starts at its default.
         Dim localData = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
-        For Each company In System.IO.Directory.GetDirectories(localData)
-            For Each folder In System.IO.Directory.GetDirectories(company, "mySQLNET.Tests_*")
-                System.IO.Directory.Delete(folder, True)
+        For Each company In System.IO.Directory.CreateDirectory(localData).GetDirectories()
+            For Each folder In company.GetDirectories("mySQLNET.Tests_*")
+                folder.Delete(True)
             Next
         Next
         Dim settings = mySQL_NET.My.MySettings.Default
         settings.Reload()
+        ' The program reads the settings, as each DBConnection does, before it saves them.
         Dim db As New mySQL_NET.DBConnection()
 
         settings.Save()

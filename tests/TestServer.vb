@@ -1,5 +1,3 @@
-Imports MySql.Data.MySqlClient
-
 ' The test account that .ci/run creates (see the README): the tests point My.Settings at it in memory.
 Friend Module TestServer
 
@@ -17,9 +15,9 @@ Friend Module TestServer
         settings.login = Login
         settings.pwd = Senha
 
-        Using conexao As New MySqlConnection("Data Source=localhost;user id=" & Login & ";password=" & Senha & ";database=Cadastro")
+        Using conexao As New MySql.Data.MySqlClient.MySqlConnection("Data Source=localhost;user id=" & Login & ";password=" & Senha & ";database=Cadastro")
             conexao.Open()
-            Dim cmd As New MySqlCommand("DELETE FROM Clientes; INSERT INTO Clientes (Codigo, Nome, Email) VALUES (1, @nome1, @email1), (2, @nome2, @email2)", conexao)
+            Dim cmd As New MySql.Data.MySqlClient.MySqlCommand("DELETE FROM Clientes; INSERT INTO Clientes (Codigo, Nome, Email) VALUES (1, @nome1, @email1), (2, @nome2, @email2)", conexao)
             cmd.Parameters.AddWithValue("@nome1", "Ana")
             cmd.Parameters.AddWithValue("@email1", "ana@exemplo.com")
             cmd.Parameters.AddWithValue("@nome2", "Bruno")
