@@ -33,6 +33,7 @@ Public Class frmMySQL
             End While
             dr.Close()
         Catch ex As Exception
+            If dr IsNot Nothing Then dr.Close()
             MsgBox(ex.Message)
         End Try
 
