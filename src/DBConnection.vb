@@ -93,7 +93,7 @@ Public Class DBConnection
     ''' Afterwards the field is Nothing, which OpenConnection treats as needing a new connection.
     ''' </summary>
     Public Sub CloseConnection()
-        If mSqlConexao.State = ConnectionState.Open Then
+        If mSqlConexao IsNot Nothing AndAlso mSqlConexao.State = ConnectionState.Open Then
             mSqlConexao.Close()
 
             mSqlConexao.Dispose()
